@@ -1,0 +1,46 @@
+namespace ProgressBarControl
+{
+    [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
+    public sealed class __ProgressBar_SinkHelper : __ProgressBar
+    {
+        public int m_dwCookie;
+
+        internal __ProgressBar_SinkHelper()
+        {
+            m_dwCookie = 0;
+        }
+    }
+
+    internal sealed class __ProgressBar_EventProvider : __ProgressBar_Event, System.IDisposable
+    {
+        private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
+        private System.Collections.ArrayList m_aEventSinkHelpers;
+        private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
+
+        private void Init()
+        {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
+            System.Guid g = new System.Guid(new byte[] { 148, 91, 248, 101, 220, 234, 223, 67, 132, 120, 237, 235, 120, 102, 153, 186 });
+            // The event interface ID goes in by ref, and the Guid is built from its 16 bytes in
+            // System.Guid byte order.
+            m_ConnectionPointContainer.FindConnectionPoint(ref g, out pCP);
+            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            m_aEventSinkHelpers = new System.Collections.ArrayList();
+        }
+
+        public __ProgressBar_EventProvider(object pContainer)
+        {
+            // The cast queries the COM object for IConnectionPointContainer and throws
+            // InvalidCastException if the object does not provide it.
+            m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(pContainer));
+        }
+
+        public void Dispose()
+        {
+            Finalize();
+            // Skips the finalizer so the cleanup does not run a second time.
+            System.GC.SuppressFinalize(this);
+        }
+    }
+}

@@ -1,0 +1,3 @@
+Partial Class Form2
+
+End Class
