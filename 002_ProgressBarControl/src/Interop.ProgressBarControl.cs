@@ -42,5 +42,28 @@ namespace ProgressBarControl
             // Skips the finalizer so the cleanup does not run a second time.
             System.GC.SuppressFinalize(this);
         }
+
+        private void Finalize()
+        {
+            // Nothing to undo until Init has found the connection point.
+            if (m_ConnectionPoint == null)
+            {
+                return;
+            }
+            // Dispose must not throw: a connection point that is already gone is left as it is.
+            try
+            {
+                foreach (__ProgressBar_SinkHelper sink in m_aEventSinkHelpers)
+                {
+                    m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                }
+                m_aEventSinkHelpers.Clear();
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+            }
+            catch (System.Exception)
+            {
+            }
+            m_ConnectionPoint = null;
+        }
     }
 }

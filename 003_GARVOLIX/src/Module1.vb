@@ -47,7 +47,8 @@ Module Module1
     ''' </summary>
     Public LoopBackSettings As Settings
     Public Stop_At, Stop_On_Error, Packet_Delay As Boolean
-    Public Packet_Timeout, Stop_At_No As Double
+    Public Packet_Timeout As Double = 1000
+    Public Stop_At_No As Double = 100
     Public CaptureFileName, LogFileName As String
     Public hw_Version, sw_Version, rd_Utility, rd_Series, FileLog As Boolean
     Public ChnagedBydropDown As Boolean
@@ -65,8 +66,8 @@ Module Module1
     Public PPCount As Integer
     Public HexByte As Double
     Public ffrows, ffcols As Integer
-    Public ShowWarnings As Boolean
-    Public SleepTime As Integer
+    Public ShowWarnings As Boolean = True
+    Public SleepTime As Integer = 100
     Public IP_Address As String
     ''' <summary>
     ''' This starts at 0 until it is assigned.
@@ -219,7 +220,7 @@ Module Module1
             Return Stop_At
         End Get
         Set(ByVal Value As Boolean)
-            Stop_At = True
+            Stop_At = Value
         End Set
     End Property
 
@@ -242,7 +243,7 @@ Module Module1
             Return Stop_On_Error
         End Get
         Set(ByVal Value As Boolean)
-            Stop_On_Error = True
+            Stop_On_Error = Value
         End Set
     End Property
 
@@ -251,7 +252,7 @@ Module Module1
             Return Packet_Delay
         End Get
         Set(ByVal Value As Boolean)
-            Packet_Delay = True
+            Packet_Delay = Value
         End Set
     End Property
     Public Property myVar_Firmwareversion() As String
@@ -450,5 +451,21 @@ Module Module1
         End Set
     End Property
 
+    ''' <summary>
+    ''' Applies the serial settings chosen in PC Settings to a port, closing it first if it is open.
+    ''' </summary>
+    Public Sub Apply_PortSettings(ByVal port As System.IO.Ports.SerialPort)
+        If port.IsOpen Then port.Close()
+        port.PortName = myVar_comport
+        port.BaudRate = myVar_baudrate
+        port.DataBits = myVar_databits
+        port.Parity = [Enum].Parse(GetType(System.IO.Ports.Parity), myVar_parity)
+        port.Handshake = [Enum].Parse(GetType(System.IO.Ports.Handshake), myVar_flowcontrol)
+        Select Case myVar_stopbits
+            Case "1.5" : port.StopBits = System.IO.Ports.StopBits.OnePointFive
+            Case "2" : port.StopBits = System.IO.Ports.StopBits.Two
+            Case Else : port.StopBits = System.IO.Ports.StopBits.One
+        End Select
+    End Sub
 
 End Module

@@ -108,11 +108,6 @@ Rs:     Try
 
             ' Once disconnected, the pending read ends here and no new read is queued.
             If ConnectionStatus Then
-                If FileLog = True Then
-                    ' The log is opened in append mode for each read and closed after writing.
-                    FW = New StreamWriter(LogFileName, True)
-                End If
-
                 Dim BytesRead As Integer = Client.GetStream.EndRead(Ar)
 
                 ' Zero bytes means the remote side closed, and returning here stops further reads.
@@ -129,25 +124,41 @@ Rs:     Try
 
                 End If
                 Client.GetStream.Flush()
-                TerminalForm.RichTextBox1.SelectionColor = Color.Green
-                TerminalForm.RichTextBox1.AppendText(Converttostring(ClientStreamBuffer))
-                If FileLog = True Then
-
-                    FW.Write(Converttostring(ClientStreamBuffer))
-                    FW.Close()
-                End If
-                TerminalForm.RichTextBox2.SelectionColor = Color.Green
-                TerminalForm.RichTextBox2.AppendText(Convert_To_Byte(ClientStreamBuffer))
-                SendMessage(TerminalForm.RichTextBox1.Handle, WM_VSCROLL, SB_BOTTOM, 0)
-                SendMessage(TerminalForm.RichTextBox2.Handle, WM_VSCROLL, SB_BOTTOM, 0)
-                ' The converters walk the whole buffer and skip zero bytes, so clearing it keeps
-                ' earlier, longer reads from showing up again.
-                Array.Clear(ClientStreamBuffer, 0, ClientStreamBuffer.Length)
+                Show_Received()
 
             End If
 
         Catch ex As Exception
             Exit Sub
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows what ClientStreamBuffer holds in the Terminal's text and hex panes and appends it to the
+    ''' log while FileLog is on, then clears the buffer. The Terminal's serial reads come here too.
+    ''' </summary>
+    Public Sub Show_Received()
+        Try
+            If FileLog = True Then
+                ' The log is opened in append mode for each read and closed after writing.
+                FW = New StreamWriter(LogFileName, True)
+            End If
+            TerminalForm.RichTextBox1.SelectionColor = Color.Green
+            TerminalForm.RichTextBox1.AppendText(Converttostring(ClientStreamBuffer))
+            If FileLog = True Then
+
+                FW.Write(Converttostring(ClientStreamBuffer))
+                FW.Close()
+            End If
+            TerminalForm.RichTextBox2.SelectionColor = Color.Green
+            TerminalForm.RichTextBox2.AppendText(Convert_To_Byte(ClientStreamBuffer))
+            SendMessage(TerminalForm.RichTextBox1.Handle, WM_VSCROLL, SB_BOTTOM, 0)
+            SendMessage(TerminalForm.RichTextBox2.Handle, WM_VSCROLL, SB_BOTTOM, 0)
+            ' The converters walk the whole buffer and skip zero bytes, so clearing it keeps
+            ' earlier, longer reads from showing up again.
+            Array.Clear(ClientStreamBuffer, 0, ClientStreamBuffer.Length)
+
+        Catch ex As Exception
         End Try
     End Sub
     Private Function Convert_To_Byte(ByVal d() As Byte) As String
