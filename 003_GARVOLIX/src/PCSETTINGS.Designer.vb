@@ -163,19 +163,19 @@ Partial Class PCSETTINGS
         '
         'SerialRadio
         '
-        Me.SerialRadio.AutoSize = True
         Me.SerialRadio.Checked = True
-        Me.SerialRadio.Location = New System.Drawing.Point(10, 20)
+        Me.SerialRadio.Location = New System.Drawing.Point(10, 18)
         Me.SerialRadio.Name = "SerialRadio"
+        Me.SerialRadio.Size = New System.Drawing.Size(80, 22)
         Me.SerialRadio.TabIndex = 0
         Me.SerialRadio.TabStop = True
         Me.SerialRadio.Text = "Serial"
         '
         'TCPRadio
         '
-        Me.TCPRadio.AutoSize = True
-        Me.TCPRadio.Location = New System.Drawing.Point(98, 20)
+        Me.TCPRadio.Location = New System.Drawing.Point(98, 18)
         Me.TCPRadio.Name = "TCPRadio"
+        Me.TCPRadio.Size = New System.Drawing.Size(80, 22)
         Me.TCPRadio.TabIndex = 1
         Me.TCPRadio.Text = "TCP/IP"
         '

@@ -86,7 +86,7 @@ Partial Class TERMINAL
         Me.RichTextBox2.Dock = System.Windows.Forms.DockStyle.Right
         Me.RichTextBox2.Name = "RichTextBox2"
         Me.RichTextBox2.ReadOnly = True
-        Me.RichTextBox2.Size = New System.Drawing.Size(280, 300)
+        Me.RichTextBox2.Size = New System.Drawing.Size(200, 300)
         Me.RichTextBox2.TabIndex = 2
         Me.RichTextBox2.Text = ""
         '
