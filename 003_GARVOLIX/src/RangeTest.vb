@@ -61,7 +61,8 @@ Public Class RangeTest
     End Sub
 
     Private Sub SettingsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsButton.Click
-        Settings.ShowDialog(Me)
+        Dim dialog As New Settings
+        dialog.ShowDialog(Me)
     End Sub
 
     Private Sub RangeTest_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
