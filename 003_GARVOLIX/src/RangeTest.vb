@@ -61,8 +61,9 @@ Public Class RangeTest
     End Sub
 
     Private Sub SettingsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsButton.Click
-        Dim dialog As New Settings
-        dialog.ShowDialog(Me)
+        Using dialog As New Settings
+            dialog.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub RangeTest_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

@@ -39,7 +39,7 @@ Public Class MainWindowTests
                 GetType(ToolStripManager).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, New Object() {key, Keys.F1})
                 Assert.True(WaitFor(Function() File.Exists(viewer & ".out") AndAlso File.ReadAllText(viewer & ".out") <> ""))
                 Assert.EndsWith("Support/GARVOLIX Help.chm", File.ReadAllText(viewer & ".out").Trim())
-                Assert.True(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Support", "GARVOLIX Help.chm")))
+                Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(GetType(Main).Assembly.Location), "Support", "GARVOLIX Help.chm")))
             End Sub)
     End Sub
 End Class

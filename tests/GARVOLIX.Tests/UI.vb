@@ -32,6 +32,10 @@ Module UI
                          body()
                      Catch ex As Exception
                          failure = ExceptionDispatchInfo.Capture(ex)
+                     Finally
+                         ' Forms left undisposed fault in their finalizers under Mono when the
+                         ' runner unloads the test domain.
+                         Global.GARVOLIX.My.MyProject.Forms.Main = Nothing
                      End Try
                      done.Set()
                  End Sub)
