@@ -67,7 +67,6 @@ Public Class RangeTest
     End Sub
 
     Private Sub RangeTest_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        TestTimer.Enabled = False
-        SerialPort1.Close()
+        Stop_Test()
     End Sub
 End Class
