@@ -415,7 +415,7 @@ Module Module1
             Return IssuedExitCmd
         End Get
         Set(ByVal Value As Boolean)
-            IssuedExitCmd = True
+            IssuedExitCmd = Value
         End Set
     End Property
 

@@ -108,12 +108,10 @@ Public Class frmautobaud
             Me.BeginInvoke(New EnablePlusPlusTimer(AddressOf EnablePP))
 
         Catch ex As Exception
-            ' Only errors whose message contains "Access to" are shown. Any other failure leaves
-            ' the scan not started, with no message.
-            If ex.Message.Contains("Access to") Then
-                Dim s As String = ex.Message.ToString
-                MsgBox(s)
-            End If
+            ' Any failure leaves the scan not started: it is shown, and the button offers Scan.
+            btnscan.Text = "Scan"
+            Dim s As String = ex.Message.ToString
+            MsgBox(s)
         End Try
     End Sub
     Private Sub Close_Serial_Port()
@@ -158,8 +156,8 @@ Public Class frmautobaud
         End Try
     End Sub
     ''' <summary>
-    ''' Runs when no reply came within 200 ms of the third "+". The scan then moves to the next
-    ''' rate, or gives up after 115200.
+    ''' Runs when no reply, or no full handshake, came within 200 ms of the third "+" or of the last
+    ''' reply. The scan then moves to the next rate, or gives up after 115200.
     ''' </summary>
     Private Sub timeout_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timeout.Tick
         Try
@@ -189,8 +187,9 @@ Public Class frmautobaud
     End Sub
 
     ''' <summary>
-    ''' This handler runs off the UI thread, so the timers are stopped through BeginInvoke. Any
-    ''' incoming data cancels the pending timeout.
+    ''' This handler runs off the UI thread, so the timers and the form's controls are changed
+    ''' through BeginInvoke. Incoming data cancels the pending timeout; until "EXIT" confirms a rate,
+    ''' the timeout starts again, so a missing or split reply moves the scan on.
     ''' </summary>
     Private Sub sp_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles sp.DataReceived
         Try
@@ -213,17 +212,21 @@ Public Class frmautobaud
             ElseIf WrittenExitCmd = True Then
                 WrittenExitCmd = False
                 If indata.Contains("EXIT") = True Then
-                    lblsts.Text = "Scan Sucessfull at " + BaudArray(BaudPosition).ToString
-                    myVar_baudrate = ScannedBaudRate.ToString
-                    ' The combo box must list the same rates in the same order as BaudArray,
-                    ' because the array index is used as the list index.
-                    PCSettings_Module.BaudRate.SelectedIndex = BaudPosition
+                    Me.BeginInvoke(New MethodInvoker(Sub()
+                        lblsts.Text = "Scan Sucessfull at " + BaudArray(BaudPosition).ToString
+                        myVar_baudrate = ScannedBaudRate.ToString
+                        ' The combo box must list the same rates in the same order as BaudArray,
+                        ' because the array index is used as the list index.
+                        PCSettings_Module.BaudRate.SelectedIndex = BaudPosition
+                        btnscan.Text = "Scan"
+                        ProgressBar1.Visible = False
+                        ProgressBar1.Value = 0
+                    End Sub))
                     Me.BeginInvoke(New UpdateBaudLabel(AddressOf UpdBaudLbl))
-                    btnscan.Text = "Scan"
-                    ProgressBar1.Visible = False
-                    ProgressBar1.Value = 0
+                    Exit Sub
                 End If
             End If
+            If btnscan.Text = "Stop" Then Me.BeginInvoke(New EnableTimeoutTimer(AddressOf EnableTT))
         Catch ex As Exception
             MsgBox("sp_DataReceived" + ex.Message)
         End Try
@@ -267,10 +270,9 @@ Public Class frmautobaud
                 PCSettings_Module.Enabled = False
             End If
         Catch ex As Exception
-            If ex.Message.Contains("Access to") Then
-                Dim s As String = ex.Message.ToString
-                MsgBox(s)
-            End If
+            btnscan.Text = "Scan"
+            Dim s As String = ex.Message.ToString
+            MsgBox(s)
         End Try
 
     End Sub

@@ -58,23 +58,24 @@ Rt:     Try
             End If
 
         Catch ex As Exception
+            ' A connect that cannot start, or a link already gone, ends disconnected, and the view
+            ' is told so.
+            ConnectionStatus = False
+            RaiseEvent Tcp_Connected()
             Exit Sub
         End Try
     End Sub
 
     Private Sub ConnectionResponse(ByVal Ar As IAsyncResult)
 
-        ' The callback runs on a pool thread and writes to form controls, which would otherwise
-        ' throw a cross-thread exception.
-        Control.CheckForIllegalCrossThreadCalls = False
-
 Recon:  Try
             With Client
 
                 .EndConnect(Ar)
+                ' Connected before the first read is queued, so data sent at once is read.
+                ConnectionStatus = True
                 .GetStream.BeginRead(ClientStreamBuffer, 0, _ReadBufferSize, AddressOf ClientStreamReader, Nothing)
             End With
-            ConnectionStatus = True
             RaiseEvent Tcp_Connected()
             ' Resetting the flag lets the next failed attempt show its message box again.
             ShownMessage = False
@@ -102,17 +103,16 @@ Recon:  Try
 
     Private Sub ClientStreamReader(ByVal Ar As IAsyncResult)
 
-        Control.CheckForIllegalCrossThreadCalls = False
-
 Rs:     Try
 
             ' Once disconnected, the pending read ends here and no new read is queued.
             If ConnectionStatus Then
                 Dim BytesRead As Integer = Client.GetStream.EndRead(Ar)
 
-                ' Zero bytes means the remote side closed, and returning here stops further reads.
+                ' Zero bytes means the remote side closed: the link is closed and no further read is queued.
                 If BytesRead < 1 Then
 
+                    Open_TCPIP("Disconnect")
                     Exit Sub
 
                 Else
@@ -120,15 +120,18 @@ Rs:     Try
                     Dim ClientStreamData(BytesRead - 1) As Byte
                     Array.Copy(ClientStreamBuffer, 0, ClientStreamData, 0, BytesRead)
 
-                    Client.GetStream.BeginRead(ClientStreamBuffer, 0, _ReadBufferSize, AddressOf ClientStreamReader, Nothing)
-
                 End If
                 Client.GetStream.Flush()
-                Show_Received()
+                ' Shown on the Terminal's thread; the next read fills the buffer only once it is
+                ' shown and cleared.
+                TerminalForm.Invoke(New MethodInvoker(AddressOf Show_Received))
+                Client.GetStream.BeginRead(ClientStreamBuffer, 0, _ReadBufferSize, AddressOf ClientStreamReader, Nothing)
 
             End If
 
         Catch ex As Exception
+            ' A failed read ends the link, as a disconnect does.
+            If ConnectionStatus Then Open_TCPIP("Disconnect")
             Exit Sub
         End Try
     End Sub
@@ -148,7 +151,6 @@ Rs:     Try
             If FileLog = True Then
 
                 FW.Write(Converttostring(ClientStreamBuffer))
-                FW.Close()
             End If
             TerminalForm.RichTextBox2.SelectionColor = Color.Green
             TerminalForm.RichTextBox2.AppendText(Convert_To_Byte(ClientStreamBuffer))
@@ -159,6 +161,8 @@ Rs:     Try
             Array.Clear(ClientStreamBuffer, 0, ClientStreamBuffer.Length)
 
         Catch ex As Exception
+        Finally
+            If FileLog = True AndAlso FW IsNot Nothing Then FW.Close()
         End Try
     End Sub
     Private Function Convert_To_Byte(ByVal d() As Byte) As String
@@ -181,7 +185,7 @@ BC:     Try
                     val = val & "0A "
                     receiveCount1 += 1
                 ElseIf d(j) = 252 Then
-                    val = "FC "
+                    val = val & "FC "
                     receiveCount1 += 1
                 End If
             Next
@@ -207,7 +211,7 @@ Chstr:  Try
                     val = val & vbNewLine
                 ElseIf dd(j) = 252 Then
 
-                    val = "."
+                    val = val & "."
                 End If
 
             Next j
@@ -227,6 +231,7 @@ Chstr:  Try
         Else
             ' This path sets the label directly and raises no Tcp_Connected event.
             ConnectionStatus = False
+            If Client IsNot Nothing Then Client.Close()
             Client = Nothing
             TerminalForm.TCPIPLabel.Text = "Cable is unplugged"
         End If

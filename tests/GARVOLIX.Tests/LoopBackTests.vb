@@ -46,6 +46,8 @@ Public Class LoopBackTests
     Public Sub ClearingASettingInTheDialogClearsItInModule1()
         Run(Sub()
                 Stop_At = True
+                Stop_On_Error = True
+                Packet_Delay = True
                 Dim view As RangeTest = OpenView(ModemPort)
                 ' The view shows the dialog modally; a timer inside its loop answers it.
                 Dim answer As New System.Windows.Forms.Timer With {.Interval = 50}
@@ -53,11 +55,13 @@ Public Class LoopBackTests
                                             If Settings_Form Is Nothing OrElse Not Settings_Form.Visible Then Exit Sub
                                             answer.Stop()
                                             Settings_Form.StopAtCheck.Checked = False
+                                            Settings_Form.StopOnErrorCheck.Checked = False
+                                            Settings_Form.PacketDelayCheck.Checked = False
                                             Settings_Form.OKButton.PerformClick()
                                         End Sub
                 answer.Start()
                 view.SettingsButton.PerformClick()
-                Assert.False(Stop_At)
+                Assert.Equal(New Boolean() {False, False, False}, New Boolean() {Stop_At, Stop_On_Error, Packet_Delay})
             End Sub)
     End Sub
 End Class

@@ -1,6 +1,18 @@
 Imports System.Reflection
 
 Public Class PCSettingsTests
+    ' Mono never raises DataReceived: the tests call the scan's handler once the reply waits.
+    Private ReadOnly Received As MethodInfo = GetType(frmautobaud).GetMethod("sp_DataReceived", BindingFlags.NonPublic Or BindingFlags.Instance)
+
+    ''' <summary>
+    ''' Chooses the port in PC Settings and opens the scan dialog from there, as a user does.
+    ''' </summary>
+    Private Function StartScan(ByVal window As Main, ByVal port As String) As frmautobaud
+        UsePort(window, port)
+        pcsetti.ScanButton.PerformClick()
+        Return Global.GARVOLIX.My.MyProject.Forms.frmautobaud
+    End Function
+
     <Fact>
     Public Sub ChoicesGoToModule1AndTheStatusBar()
         Run(Sub()
@@ -46,9 +58,7 @@ Public Class PCSettingsTests
     Public Sub ScanOnASilentPortStepsThroughEveryRateAndFails()
         Run(Sub()
                 Dim window As Main = StartMain()
-                UsePort(window, SilentPort)
-                pcsetti.ScanButton.PerformClick()
-                Dim scan As frmautobaud = Global.GARVOLIX.My.MyProject.Forms.frmautobaud
+                Dim scan As frmautobaud = StartScan(window, SilentPort)
                 Assert.False(window.MenuStrip1.Enabled)
                 Dim seen As New List(Of String)
                 Assert.True(WaitFor(Function()
@@ -66,19 +76,54 @@ Public Class PCSettingsTests
     Public Sub ScanOnTheModemFindsItsRate()
         Run(Sub()
                 Dim window As Main = StartMain()
-                UsePort(window, ModemPort)
-                pcsetti.ScanButton.PerformClick()
-                Dim scan As frmautobaud = Global.GARVOLIX.My.MyProject.Forms.frmautobaud
-                ' Mono never raises DataReceived: the handler is called once the reply waits.
-                Dim received As MethodInfo = GetType(frmautobaud).GetMethod("sp_DataReceived", BindingFlags.NonPublic Or BindingFlags.Instance)
-                For Each reply As String In New String() {"OK", "EXIT"}
-                    Assert.True(WaitFor(Function() scan.sp.BytesToRead >= reply.Length + 1), reply)
-                    received.Invoke(scan, New Object() {scan.sp, Nothing})
-                Next
+                Dim scan As frmautobaud = StartScan(window, ModemPort)
+                ' The handler runs on a thread of its own, as SerialPort raises it, with
+                ' cross-thread calls checked.
+                Control.CheckForIllegalCrossThreadCalls = True
+                Try
+                    For Each reply As String In New String() {"OK", "EXIT"}
+                        Assert.True(WaitFor(Function() scan.sp.BytesToRead >= reply.Length + 1), reply)
+                        Dim failure As Exception = Nothing
+                        Dim handler As New Thread(Sub()
+                                                      Try
+                                                          Received.Invoke(scan, New Object() {scan.sp, Nothing})
+                                                      Catch ex As Exception
+                                                          failure = ex.InnerException
+                                                      End Try
+                                                  End Sub) With {.IsBackground = True}
+                        handler.Start()
+                        Assert.True(WaitFor(Function() Not handler.IsAlive), reply)
+                        Assert.Null(failure)
+                    Next
+                    Assert.True(WaitFor(Function() window.ToolLabelBaudRate.Text = "   1200"))
+                Finally
+                    Control.CheckForIllegalCrossThreadCalls = False
+                End Try
                 Assert.Equal("Scan Sucessfull at 1200", scan.lblsts.Text)
-                Assert.True(WaitFor(Function() window.ToolLabelBaudRate.Text = "   1200"))
+                Assert.Equal("Scan", scan.btnscan.Text)
                 Assert.Equal("1200", pcsetti.BaudRate.Text)
                 Assert.Equal("1200", myVar_baudrate)
+                scan.Button2.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScanMovesOnWhenNoEXITFollowsTheOK()
+        Run(Sub()
+                Dim window As Main = StartMain()
+                Dim scan As frmautobaud = StartScan(window, ModemPort)
+                Assert.True(WaitFor(Function() scan.sp.BytesToRead >= 3))
+                Received.Invoke(scan, New Object() {scan.sp, Nothing})
+                ' The modem's EXIT is never handled: the scan goes on through the other rates.
+                Assert.True(WaitFor(Function() scan.lblsts.Text = "Auto Scan Failed", 20000))
+                ' Their "+++" left the stand-in in command mode: a CR ends the "+" it holds, and ATGEX
+                ' returns it to data mode.
+                Dim reply As String = ""
+                scan.sp.Write(vbCr & "ATGEX" & vbCr)
+                Assert.True(WaitFor(Function()
+                                        If scan.sp.BytesToRead > 0 Then reply &= scan.sp.ReadExisting()
+                                        Return reply.Contains("ERROR" & vbCr & "EXIT" & vbCr)
+                                    End Function))
                 scan.Button2.PerformClick()
             End Sub)
     End Sub
