@@ -79,8 +79,7 @@ namespace AxProgressBarControl
         {
             get
             {
-                // The cast to object forces a plain reference comparison on the COM interface.
-                if ((object)ocx == null)
+                if (ocx == null)
                 {
                     throw new InvalidActiveXStateException("Horizontalno", ActiveXInvokeKind.PropertyGet);
                 }
@@ -88,7 +87,7 @@ namespace AxProgressBarControl
             }
             set
             {
-                if ((object)ocx == null)
+                if (ocx == null)
                 {
                     throw new InvalidActiveXStateException("Horizontalno", ActiveXInvokeKind.PropertySet);
                 }
@@ -102,7 +101,7 @@ namespace AxProgressBarControl
         {
             get
             {
-                if ((object)ocx == null)
+                if (ocx == null)
                 {
                     throw new InvalidActiveXStateException("Value", ActiveXInvokeKind.PropertyGet);
                 }
@@ -110,7 +109,7 @@ namespace AxProgressBarControl
             }
             set
             {
-                if ((object)ocx == null)
+                if (ocx == null)
                 {
                     throw new InvalidActiveXStateException("Value", ActiveXInvokeKind.PropertySet);
                 }
@@ -124,7 +123,7 @@ namespace AxProgressBarControl
         {
             get
             {
-                if ((object)ocx == null)
+                if (ocx == null)
                 {
                     throw new InvalidActiveXStateException("PrvaGranica", ActiveXInvokeKind.PropertyGet);
                 }
@@ -132,7 +131,7 @@ namespace AxProgressBarControl
             }
             set
             {
-                if ((object)ocx == null)
+                if (ocx == null)
                 {
                     throw new InvalidActiveXStateException("PrvaGranica", ActiveXInvokeKind.PropertySet);
                 }
@@ -146,7 +145,7 @@ namespace AxProgressBarControl
         {
             get
             {
-                if ((object)ocx == null)
+                if (ocx == null)
                 {
                     throw new InvalidActiveXStateException("DrugaGranica", ActiveXInvokeKind.PropertyGet);
                 }
@@ -154,7 +153,7 @@ namespace AxProgressBarControl
             }
             set
             {
-                if ((object)ocx == null)
+                if (ocx == null)
                 {
                     throw new InvalidActiveXStateException("DrugaGranica", ActiveXInvokeKind.PropertySet);
                 }
@@ -173,7 +172,7 @@ namespace AxProgressBarControl
         {
             get
             {
-                if ((object)ocx == null)
+                if (ocx == null)
                 {
                     throw new InvalidActiveXStateException("CtlBackColor", ActiveXInvokeKind.PropertyGet);
                 }
@@ -181,7 +180,7 @@ namespace AxProgressBarControl
             }
             set
             {
-                if ((object)ocx == null)
+                if (ocx == null)
                 {
                     throw new InvalidActiveXStateException("CtlBackColor", ActiveXInvokeKind.PropertySet);
                 }

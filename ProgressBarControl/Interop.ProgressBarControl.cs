@@ -20,12 +20,10 @@ namespace ProgressBarControl
 
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
             System.Guid g = new System.Guid(new byte[] { 148, 91, 248, 101, 220, 234, 223, 67, 132, 120, 237, 235, 120, 102, 153, 186 });
             // The event interface ID goes in by ref, and the Guid is built from its 16 bytes in
             // System.Guid byte order.
-            m_ConnectionPointContainer.FindConnectionPoint(ref g, out pCP);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            m_ConnectionPointContainer.FindConnectionPoint(ref g, out m_ConnectionPoint);
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 
@@ -38,12 +36,12 @@ namespace ProgressBarControl
 
         public void Dispose()
         {
-            Finalize();
-            // Skips the finalizer so the cleanup does not run a second time.
+            Cleanup();
+            // The cleanup is done, so the runtime need not finalize this object.
             System.GC.SuppressFinalize(this);
         }
 
-        private void Finalize()
+        private void Cleanup()
         {
             // Nothing to undo until Init has found the connection point.
             if (m_ConnectionPoint == null)
