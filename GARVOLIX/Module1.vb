@@ -1,8 +1,3 @@
-Imports System.io
-Imports System.Windows.Forms.VisualStyles.VisualStyleElement
-Imports System.Threading.Timer
-Imports System.Timers
-
 ''' <summary>
 ''' Module members are shared by the whole program, so every form that uses these names reads and
 ''' writes the same single value.

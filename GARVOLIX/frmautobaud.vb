@@ -1,9 +1,6 @@
 'Description        :   This form scans for the baud rate thru AT Commands.
 
 Option Explicit On
-Imports System.Math
-Imports System.IO.Ports
-Imports System.Threading
 Public Class frmautobaud
     Dim WrittenPlusPlusCmd As Boolean
     Dim WrittenExitCmd As Boolean

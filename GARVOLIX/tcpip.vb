@@ -1,6 +1,4 @@
 Imports System.net.sockets
-Imports System.Text
-Imports System.IO
 
 
 Public Class tcpip
