@@ -185,11 +185,11 @@ Public Class Main
         Next
 
         Dim i As Integer
-        ' ChnagedBydropDown is set only when the clicked text matches an entry in the port list.
+        ' ChangedByDropDown is set only when the clicked text matches an entry in the port list.
         For i = 0 To pcsetti.Comport.Items.Count - 1
             If e.ClickedItem.Text = pcsetti.Comport.Items(i).ToString Then
                 pcsetti.Comport.SelectedIndex = i
-                ChnagedBydropDown = True
+                ChangedByDropDown = True
                 Exit For
 
             End If
@@ -239,7 +239,7 @@ Public Class Main
                 ToolLabelBaudRate.Text = "   " + myVar_baudrate
                 ' For example, "8, None, 1, None", built from the current myVar_ values.
                 ToolLabelOther.Text = myVar_databits + ", " + myVar_parity + ", " + myVar_stopbits + ", " + myVar_flowcontrol
-                ChnagedBydropDown = True
+                ChangedByDropDown = True
                 Exit For
             End If
         Next
@@ -303,12 +303,12 @@ Public Class Main
     ''' </summary>
     Private Sub NewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click
         Try
-            Dim newproces As New Process
-            Dim winsize As New ProcessStartInfo
-            winsize.FileName = AppDomain.CurrentDomain.BaseDirectory + "GARVOLIX.exe"
-            winsize.UseShellExecute = True
-            newproces.StartInfo = winsize
-            newproces.Start()
+            Dim newProcess As New Process
+            Dim startInfo As New ProcessStartInfo
+            startInfo.FileName = AppDomain.CurrentDomain.BaseDirectory + "GARVOLIX.exe"
+            startInfo.UseShellExecute = True
+            newProcess.StartInfo = startInfo
+            newProcess.Start()
         Catch ex As Exception
         End Try
     End Sub

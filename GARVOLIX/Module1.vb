@@ -46,7 +46,7 @@ Module Module1
     Public Stop_At_No As Double = 100
     Public CaptureFileName, LogFileName As String
     Public hw_Version, sw_Version, rd_Utility, rd_Series, FileLog As Boolean
-    Public ChnagedBydropDown As Boolean
+    Public ChangedByDropDown As Boolean
     ''' <summary>
     ''' These start at 0 until they are set, and they are also reachable through the TempBaudRate,
     ''' TempDataBits, TempStopBit, TempHandShake and TempParity properties.
@@ -170,12 +170,12 @@ Module Module1
             TempPTY = Value
         End Set
     End Property
-    Public Property ChnageByDropdown() As Boolean
+    Public Property ChangeByDropDown() As Boolean
         Get
-            Return ChnagedBydropDown
+            Return ChangedByDropDown
         End Get
         Set(ByVal Value As Boolean)
-            ChnagedBydropDown = Value
+            ChangedByDropDown = Value
         End Set
     End Property
     Public Property FileLogging() As Boolean
