@@ -328,7 +328,7 @@ Public Class Main
 
             End If
             ' For example, myVar_comport "COM3" and name "Lab" give "GARVOLIX (COM3) - Lab".
-            Me.Text = "GARVOLIX (" + myVar_comport + ") - " + WindowName.ToString
+            Me.Text = "GARVOLIX (" + myVar_comport + ") - " + WindowName
 
         Catch ex As Exception
             Return

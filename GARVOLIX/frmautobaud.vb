@@ -34,7 +34,7 @@ Public Class frmautobaud
 
         ' The maximum is 80 and each of the eight rates adds 10, so the last rate reaches exactly
         ' 80. The guard keeps Value from going past Maximum.
-        If ProgressBar1.Value <> 80 Then
+        If ProgressBar1.Value <> ProgressBar1.Maximum Then
             ProgressBar1.Value += 10
         End If
     End Sub
@@ -107,8 +107,7 @@ Public Class frmautobaud
         Catch ex As Exception
             ' Any failure leaves the scan not started: it is shown, and the button offers Scan.
             btnscan.Text = "Scan"
-            Dim s As String = ex.Message.ToString
-            MsgBox(s)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub Close_Serial_Port()
@@ -268,8 +267,7 @@ Public Class frmautobaud
             End If
         Catch ex As Exception
             btnscan.Text = "Scan"
-            Dim s As String = ex.Message.ToString
-            MsgBox(s)
+            MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -113,11 +113,6 @@ Rs:     Try
                     Open_TCPIP("Disconnect")
                     Exit Sub
 
-                Else
-
-                    Dim ClientStreamData(BytesRead - 1) As Byte
-                    Array.Copy(ClientStreamBuffer, 0, ClientStreamData, 0, BytesRead)
-
                 End If
                 Client.GetStream.Flush()
                 ' Shown on the Terminal's thread; the next read fills the buffer only once it is
