@@ -36,7 +36,7 @@ Public Class tcpip
 
     Public Sub Open_TCPIP(ByVal conS As String)
 
-Rt:     Try
+        Try
 
             If conS = "Connect" Then
                 Client = Nothing
@@ -66,7 +66,7 @@ Rt:     Try
 
     Private Sub ConnectionResponse(ByVal Ar As IAsyncResult)
 
-Recon:  Try
+        Try
             With Client
 
                 .EndConnect(Ar)
@@ -101,7 +101,7 @@ Recon:  Try
 
     Private Sub ClientStreamReader(ByVal Ar As IAsyncResult)
 
-Rs:     Try
+        Try
 
             ' Once disconnected, the pending read ends here and no new read is queued.
             If ConnectionStatus Then
@@ -159,7 +159,7 @@ Rs:     Try
         End Try
     End Sub
     Private Function Convert_To_Byte(ByVal d() As Byte) As String
-BC:     Try
+        Try
 
             Dim val As String = ""
             ' This scans the full buffer rather than BytesRead and relies on the clear after each
@@ -191,7 +191,7 @@ BC:     Try
         End Try
     End Function
     Private Function Converttostring(ByVal dd() As Byte) As String
-Chstr:  Try
+        Try
             Dim val As String = ""
             For j As Integer = 0 To ClientStreamBuffer.Length - 1
 
